@@ -1,0 +1,29 @@
+Public Class FileWriter
+    Public Sub FileWrite(ByVal FileNameData As String, ByVal Data As String, ByVal AppendMode As Boolean, ByVal CodeSet As Integer)
+        Try
+            ' CodeSet is a code page number, such as 65001 for UTF-8; AppendMode False overwrites
+            ' the file.
+            Dim writer As New System.IO.StreamWriter(FileNameData, AppendMode, System.Text.Encoding.GetEncoding(CodeSet))
+            writer.Write(Data)
+            writer.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+    Public Sub Ini_Writer(ByVal Data As String, ByVal FileName As String)
+        Dim rfn As Integer
+        Dim flagTmp As Boolean
+        Try
+            ' FreeFile gives a file number not already in use.
+            rfn = FreeFile()
+            FileOpen(rfn, FileName, OpenMode.Append)
+            PrintLine(rfn, Data)
+            flagTmp = True
+        Catch ex As Exception
+            MsgBox(FileName + "が正常生成されませんでした" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+        Finally
+            If flagTmp = True Then FileClose(rfn)
+        End Try
+    End Sub
+
+End Class
