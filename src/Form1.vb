@@ -853,7 +853,7 @@ Public Class Form1
             If Me.CBox_HeadCode.Checked = True Then
                 ' The header expands only \s_today and \s_time. Rows expand \lcnt, \now and \time,
                 ' and the footer expands \today, \now and \time.
-                obj.a(OutputFullPath, _
+                obj.FileWrite(OutputFullPath, _
                       Me.TBox_HeadCode.Text.Replace("\s_today", Today).Replace("\s_time", TimeOfDay), False, CharCodeNo)
             End If
 
@@ -922,7 +922,7 @@ Public Class Form1
                     Power2P = Power(2)
 
                     '=====[ 書き込み ]=====
-                    obj.a(OutputFullPath, _
+                    obj.FileWrite(OutputFullPath, _
                           Me.TBox_MidCode.Text.Replace("\lcnt", i + 1).Replace("\now", Now).Replace("\time", TimeOfDay).Replace(Item0_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(0).Text).Replace(Item1_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(1).Text).Replace(Item2_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(2).Text).Replace(Item3_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(3).Text).Replace(Item4_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(4).Text).Replace(Item5_OutputKeyWord_1, ModeName).Replace(Item5_OutputKeyWord_2, BattleMode).Replace(Item5_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(5).Text).Replace(Item6_OutputKeyWord_1, UseChar1P).Replace(Item6_OutputKeyWord_2, UseChar2P).Replace(Item6_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(6).Text).Replace(Item7_OutputKeyWord_1, Power1P).Replace(Item7_OutputKeyWord_2, Power2P).Replace(Item7_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(7).Text).Replace(Item8_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(8).Text), True, CharCodeNo)
 Output_EndScript:
                 Next
@@ -931,7 +931,7 @@ Output_EndScript:
 
             '=====[ フッタ部書き込み ]=====
             If Me.CBox_FootCode.Checked = True Then
-                obj.a(OutputFullPath, _
+                obj.FileWrite(OutputFullPath, _
                       Me.TBox_FootCode.Text.Replace("\today", Today).Replace("\now", Now).Replace("\time", TimeOfDay), True, CharCodeNo)
             End If
 

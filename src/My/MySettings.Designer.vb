@@ -44,4 +44,16 @@ Namespace My
             End Get
         End Property
     End Class
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        Friend ReadOnly Property Settings() As Global.thXX_ReplayTableMaker.My.MySettings
+            Get
+                Return Global.thXX_ReplayTableMaker.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
