@@ -285,8 +285,8 @@ Public Class Form1
             Me.TBox_MidCode.Clear()
             Me.TBox_FootCode.Clear()
 
-            If System.IO.File.Exists("style" & "\" & Me.CBox_StyleFiles.Text) = True Then
-                If ReadFile("style" & "\" & Me.CBox_StyleFiles.Text, "style") = False Then
+            If System.IO.File.Exists(System.IO.Path.Combine("style", Me.CBox_StyleFiles.Text)) = True Then
+                If ReadFile(System.IO.Path.Combine("style", Me.CBox_StyleFiles.Text), "style") = False Then
                     MsgBox("スタイルファイルの読み込みに失敗しました", MsgBoxStyle.Critical)
                 End If
             Else
@@ -474,8 +474,8 @@ Public Class Form1
         'スタイルフォルダが存在している場合は使用できるスタイルファイルを読み込んでコンボボックスに格納する
         If FolderExist("style") = True Then
             'mystyle.rtsが存在していたら読み込む
-            If FileExist("style\mystyle.rts") = True Then
-                If ReadFile("style\mystyle.rts", "style") = False Then
+            If FileExist(System.IO.Path.Combine("style", "mystyle.rts")) = True Then
+                If ReadFile(System.IO.Path.Combine("style", "mystyle.rts"), "style") = False Then
                     MsgBox("mystyle.rtsの読み込みに失敗しました", MsgBoxStyle.Critical)
                 End If
             End If
@@ -806,7 +806,7 @@ Public Class Form1
 
         ' The path is built from the label text, which Initialize, ReadFile and OutFolderSelect
         ' keep in step with OutputFolderPath.
-        OutputFullPath = Me.Label_OutputFolderPath.Text & "\" & FileName
+        OutputFullPath = System.IO.Path.Combine(Me.Label_OutputFolderPath.Text, FileName)
 
         SelectStyle = 0
 
@@ -1121,10 +1121,10 @@ Output_EndScript:
             Dim OKStyle As Boolean = False
 
             If FolderExist("style") = True Then
-                If FileExist("style\mystyle.rts") = True Then
-                    If ReadOnlyType("style\mystyle.rts") = False Then
+                If FileExist(System.IO.Path.Combine("style", "mystyle.rts")) = True Then
+                    If ReadOnlyType(System.IO.Path.Combine("style", "mystyle.rts")) = False Then
                         '上書き用に新規作成する前に、一旦削除
-                        System.IO.File.Delete("style\mystyle.rts")
+                        System.IO.File.Delete(System.IO.Path.Combine("style", "mystyle.rts"))
 
                         OKStyle = True
                     Else
@@ -1156,7 +1156,7 @@ Output_EndScript:
                     Items = Items & Style_SaveItem2 & "`" & Me.TBox_FootCode.Lines(CountInt).TrimEnd & vbCrLf
                 Next
 
-                obj.Ini_Writer(Items, "style\mystyle.rts")
+                obj.Ini_Writer(Items, System.IO.Path.Combine("style", "mystyle.rts"))
                 Me.Label_Information.Text = "設定の保存が完了しました"
             Else
                 MsgBox("mystyle.rtsは読み取り専用属性に設定されています", MsgBoxStyle.Critical)
