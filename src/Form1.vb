@@ -851,8 +851,8 @@ Public Class Form1
 
             '=====[ 先頭行書き込み ]=====
             If Me.CBox_HeadCode.Checked = True Then
-                ' The header expands only \s_today and \s_time. Rows expand \lcnt, \now and \time,
-                ' and the footer expands \today, \now and \time.
+                ' Every part expands \s_today and \s_time. Rows also expand \lcnt, \now and \time,
+                ' and the footer \today, \now and \time.
                 obj.FileWrite(OutputFullPath, _
                       Me.TBox_HeadCode.Text.Replace("\s_today", Today).Replace("\s_time", TimeOfDay), False, CharCodeNo)
             End If
@@ -923,7 +923,7 @@ Public Class Form1
 
                     '=====[ 書き込み ]=====
                     obj.FileWrite(OutputFullPath, _
-                          Me.TBox_MidCode.Text.Replace("\lcnt", i + 1).Replace("\now", Now).Replace("\time", TimeOfDay).Replace(Item0_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(0).Text).Replace(Item1_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(1).Text).Replace(Item2_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(2).Text).Replace(Item3_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(3).Text).Replace(Item4_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(4).Text).Replace(Item5_OutputKeyWord_1, ModeName).Replace(Item5_OutputKeyWord_2, BattleMode).Replace(Item5_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(5).Text).Replace(Item6_OutputKeyWord_1, UseChar1P).Replace(Item6_OutputKeyWord_2, UseChar2P).Replace(Item6_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(6).Text).Replace(Item7_OutputKeyWord_1, Power1P).Replace(Item7_OutputKeyWord_2, Power2P).Replace(Item7_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(7).Text).Replace(Item8_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(8).Text), True, CharCodeNo)
+                          Me.TBox_MidCode.Text.Replace("\s_today", Today).Replace("\s_time", TimeOfDay).Replace("\lcnt", i + 1).Replace("\now", Now).Replace("\time", TimeOfDay).Replace(Item0_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(0).Text).Replace(Item1_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(1).Text).Replace(Item2_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(2).Text).Replace(Item3_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(3).Text).Replace(Item4_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(4).Text).Replace(Item5_OutputKeyWord_1, ModeName).Replace(Item5_OutputKeyWord_2, BattleMode).Replace(Item5_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(5).Text).Replace(Item6_OutputKeyWord_1, UseChar1P).Replace(Item6_OutputKeyWord_2, UseChar2P).Replace(Item6_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(6).Text).Replace(Item7_OutputKeyWord_1, Power1P).Replace(Item7_OutputKeyWord_2, Power2P).Replace(Item7_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(7).Text).Replace(Item8_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(8).Text), True, CharCodeNo)
 Output_EndScript:
                 Next
             End If
@@ -932,7 +932,7 @@ Output_EndScript:
             '=====[ フッタ部書き込み ]=====
             If Me.CBox_FootCode.Checked = True Then
                 obj.FileWrite(OutputFullPath, _
-                      Me.TBox_FootCode.Text.Replace("\today", Today).Replace("\now", Now).Replace("\time", TimeOfDay), True, CharCodeNo)
+                      Me.TBox_FootCode.Text.Replace("\s_today", Today).Replace("\s_time", TimeOfDay).Replace("\today", Today).Replace("\now", Now).Replace("\time", TimeOfDay), True, CharCodeNo)
             End If
 
             Me.PBar_Output.Value = 0
