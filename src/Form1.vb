@@ -901,12 +901,14 @@ Public Class Form1
                         If Mode <> "Match" Then
                             GoTo Output_EndScript
                         End If
+                        BattleMode = ModeNode(1) & " vs " & ModeNode(3)
+                        UseChar2P = UseChar(2)
                     Else
                         '通常モード
                         If Mode = "Match" Then
-                            ' A Match row needs at least four mode words and three character words
-                            ' here. A row with fewer throws, and the Catch below ends the whole
-                            ' output.
+                            ' In this and the Match-only branch, a Match row needs at least four
+                            ' mode words and three character words. A row with fewer throws, and
+                            ' the Catch below ends the whole output.
                             BattleMode = ModeNode(1) & " vs " & ModeNode(3)
                             UseChar2P = UseChar(2)
                         End If

@@ -320,8 +320,9 @@ Public Class JobTests
             f.Button_Run.PerformClick()
             Assert.Equal("th9_01.rpy;th9_02.rpy;", File.ReadAllText(output))
             f.RButton_OutputMode3.Checked = True
+            f.TBox_MidCode.Text = "\s_fname \r_mode_2 \r_char_2p;"
             f.Button_Run.PerformClick()
-            Assert.Equal("th9_03.rpy;", File.ReadAllText(output))
+            Assert.Equal("th9_03.rpy 人間 vs 人間 咲夜;", File.ReadAllText(output, Workplace.ShiftJis))
         End Using
     End Sub
 
