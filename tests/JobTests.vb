@@ -252,15 +252,17 @@ Public Class JobTests
     Public Sub SaveCode_WritesMyStyleAfresh()
         Using w As New Workplace()
             Dim f = w.Start()
-            f.TBox_HeadCode.Text = "<h>  "
+            f.TBox_HeadCode.Text = "見出し  "
             f.TBox_MidCode.Text = "m1" & vbCrLf & "m2"
             f.TBox_FootCode.Text = "f"
             f.Button_SaveCode.PerformClick()
             f.Button_SaveCode.PerformClick()
 
-            Assert.Equal({"[Head]`<h>", "[Mid ]`m1", "[Mid ]`m2", "[Foot]`f"},
-                         File.ReadAllLines(Path.Combine(w.Root, "style", "mystyle.rts")).Where(Function(l) l <> ""))
+            Assert.Equal({"[Head]`見出し", "[Mid ]`m1", "[Mid ]`m2", "[Foot]`f"},
+                         File.ReadAllLines(Path.Combine(w.Root, "style", "mystyle.rts"), Workplace.ShiftJis).Where(Function(l) l <> ""))
             Assert.Equal("設定の保存が完了しました", f.Label_Information.Text)
+            Dim g = w.Start()
+            Assert.Equal({"見出し", "m1" & vbCrLf & "m2", "f"}, {g.TBox_HeadCode.Text, g.TBox_MidCode.Text, g.TBox_FootCode.Text})
         End Using
     End Sub
 
@@ -368,7 +370,10 @@ Public Class JobTests
 
     <Fact>
     Public Sub Closing_WritesConfigThatTheNextStartReadsBack()
-        Using w As New Workplace()
+        Using w As New Workplace(), d As New Dialogs("OK", "Cancel")
+            Dim replays = Path.Combine(w.Root, "リプレイ")
+            Directory.CreateDirectory(replays)
+            w.WriteConfig(replayFolder:=replays)
             Dim f = w.Start()
             f.TBox_OutputName.Text = "Next.csv"
             f.CBox_HeadCode.Checked = False
@@ -379,7 +384,7 @@ Public Class JobTests
             Assert.True(f.IsDisposed OrElse Not f.Visible)
 
             Dim g = w.Start()
-            Assert.Equal(w.Replays, g.Label_ReplayFolderPath.Text)
+            Assert.Equal(replays, g.Label_ReplayFolderPath.Text)
             Assert.Equal(w.Out, g.Label_OutputFolderPath.Text)
             Assert.Equal("Next.csv", g.TBox_OutputName.Text)
             Assert.Equal({False, True, False}, {g.CBox_HeadCode.Checked, g.CBox_MidCode.Checked, g.CBox_FootCode.Checked})
