@@ -14,8 +14,8 @@ Public Class ListViewItemComparer
     '並び替える方法
     Private _mode As ComparerMode
     ''' <summary>
-    ''' Optional mode for each column index; when it covers the current column, it replaces Mode at
-    ''' each compare.
+    ''' Optional mode for each column index; when it covers the current column, a compare uses it
+    ''' instead of Mode.
     ''' </summary>
     Private _columnModes As ComparerMode()
 
@@ -103,13 +103,13 @@ Public Class ListViewItemComparer
         Dim itemy As ListViewItem = CType(y, ListViewItem)
 
         '列ごとのComparerModeがセットされている時、列モードを上書き
+        ' Only for this compare: a column past the end of the array uses Mode.
+        Dim compareMode As ComparerMode = _mode
         If Not _columnModes Is Nothing AndAlso _columnModes.Length > _column Then
-            ' This writes Mode itself, so a column past the end of the array keeps the mode of the
-            ' previous compare.
-            _mode = _columnModes(_column)
+            compareMode = _columnModes(_column)
         End If
 
-        Select Case _mode
+        Select Case compareMode
             Case ComparerMode.String
                 '比較する
                 returnVal = [String].Compare(itemx.SubItems(_column).Text, _
@@ -120,14 +120,14 @@ Public Class ListViewItemComparer
                 Dim ix As Integer = Integer.Parse(itemx.SubItems(_column).Text)
                 Dim iy As Integer = Integer.Parse(itemy.SubItems(_column).Text)
                 '比較する
-                returnVal = ix - iy
+                returnVal = ix.CompareTo(iy)
                 Exit Select
             Case ComparerMode.Long
                 '整数に変換する
                 Dim ix As Long = Long.Parse(itemx.SubItems(_column).Text)
                 Dim iy As Long = Long.Parse(itemy.SubItems(_column).Text)
                 '比較する
-                returnVal = ix - iy
+                returnVal = ix.CompareTo(iy)
                 Exit Select
             Case ComparerMode.Double
                 '数値に変換する

@@ -25,7 +25,7 @@ Public Class RuleTests
         comparer.Column = 1
         Assert.Equal(1, comparer.Compare(Item("", "10"), Item("", "9")))
         comparer.Column = 2
-        Assert.Equal(1, comparer.Compare(Item("", "", "10"), Item("", "", "9")))
+        Assert.Equal(-1, comparer.Compare(Item("", "", "2005/8/9"), Item("", "", "2005/10/1")))
     End Sub
 
     <Fact>
