@@ -917,11 +917,11 @@ Public Class Form1
 
                     '=====[ 初期体力の分解 ]=====
                     Power = Me.LView_ReplayFiles.Items(i).SubItems(7).Text.Split(" ")
-                    ' The strength text must have at least three space-separated words, with 1P at
-                    ' index 0 and 2P at index 2. Fewer words throw, and the Catch below stops the
-                    ' whole output with the file partly written.
+                    ' 1P is at index 0 and 2P at index 2. A strength text of fewer than three
+                    ' words, such as an empty one when the line is absent, leaves 2P empty.
                     Power1P = Power(0)
-                    Power2P = Power(2)
+                    Power2P = ""
+                    If Power.Length > 2 Then Power2P = Power(2)
 
                     '=====[ 書き込み ]=====
                     obj.FileWrite(OutputFullPath, _

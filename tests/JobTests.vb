@@ -268,8 +268,8 @@ Public Class JobTests
 
     <Fact>
     Public Sub Run_WritesHeaderRowsAndFooterWithMacrosExpanded()
-        Using w As New Workplace()
-            w.WriteReplay("th9_01.rpy", "2005/08/15 12:34", "Alice", "Story", "霊夢")
+        Using w As New Workplace(), d As New Dialogs()
+            w.WriteReplay("th9_01.rpy", "2005/08/15 12:34", "Alice", "Story", "霊夢", "5")
             w.WriteReplay("th9_02.rpy", "2005/09/01 08:00", "Bob", "Match 人間 vs 人間", "魔理沙 vs 咲夜", "3 vs 4")
             Dim f = w.Start()
             f.TBox_HeadCode.Text = "<t>\s_today \s_time" & vbCrLf
@@ -281,7 +281,7 @@ Public Class JobTests
             text = Regex.Replace(text, "\d{1,2}:\d{2}:\d{2}( ?[AP]M)?", "TIME")
             Dim today = CStr(Date.Today)
             Assert.Equal("<t>" & today & " TIME" & vbCrLf &
-                         "1 Alice Story [] 霊夢/ 5/5 th9_01.rpy " & today & " TIME" & vbCrLf &
+                         "1 Alice Story [] 霊夢/ 5/ th9_01.rpy " & today & " TIME" & vbCrLf &
                          "2 Bob Match [人間 vs 人間] 魔理沙/咲夜 3/4 th9_02.rpy " & today & " TIME" & vbCrLf &
                          "</t>" & today & " TIME", text)
             Assert.Equal("出力が完了しました", f.Label_Information.Text)
