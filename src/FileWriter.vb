@@ -3,9 +3,9 @@ Public Class FileWriter
         Try
             ' CodeSet is a code page number, such as 65001 for UTF-8; AppendMode False overwrites
             ' the file.
-            Dim writer As New System.IO.StreamWriter(FileNameData, AppendMode, System.Text.Encoding.GetEncoding(CodeSet))
-            writer.Write(Data)
-            writer.Close()
+            Using writer As New System.IO.StreamWriter(FileNameData, AppendMode, System.Text.Encoding.GetEncoding(CodeSet))
+                writer.Write(Data)
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -17,8 +17,8 @@ Public Class FileWriter
             ' FreeFile gives a file number not already in use.
             rfn = FreeFile()
             FileOpen(rfn, FileName, OpenMode.Append)
-            PrintLine(rfn, Data)
             flagTmp = True
+            PrintLine(rfn, Data)
         Catch ex As Exception
             MsgBox(FileName + "が正常生成されませんでした" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally

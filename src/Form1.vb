@@ -437,6 +437,7 @@ Public Class Form1
         If UBound(Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)) > 0 Then
             MsgBox("多重起動はできません。", MsgBoxStyle.Information)
             Application.Exit()
+            Exit Function
         End If
 
         'リストビューソートの初期化
@@ -1073,7 +1074,8 @@ Output_EndScript:
             MsgBox(ex.Message, MsgBoxStyle.Critical)
             ReadFile = False
         Finally
-            sr.Close()
+            ' sr is Nothing when the file could not be opened.
+            If Not sr Is Nothing Then sr.Close()
         End Try
 
     End Function
