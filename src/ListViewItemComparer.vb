@@ -131,10 +131,10 @@ Public Class ListViewItemComparer
                 Exit Select
             Case ComparerMode.Double
                 '数値に変換する
-                Dim flagx As Double = Double.Parse(itemx.SubItems(_column).Text)
-                Dim flagy As Double = Double.Parse(itemy.SubItems(_column).Text)
+                Dim dx As Double = Double.Parse(itemx.SubItems(_column).Text)
+                Dim dy As Double = Double.Parse(itemy.SubItems(_column).Text)
                 '比較する
-                returnVal = flagx - flagy
+                returnVal = dx - dy
                 Exit Select
             Case ComparerMode.DateTime
                 '日付に変換する
