@@ -11,18 +11,18 @@ Public Class FileWriter
         End Try
     End Sub
     Public Sub Ini_Writer(ByVal Data As String, ByVal FileName As String)
-        Dim rfn As Integer
-        Dim flagTmp As Boolean
+        Dim fileNumber As Integer
+        Dim fileOpened As Boolean
         Try
             ' FreeFile gives a file number not already in use.
-            rfn = FreeFile()
-            FileOpen(rfn, FileName, OpenMode.Append)
-            flagTmp = True
-            PrintLine(rfn, Data)
+            fileNumber = FreeFile()
+            FileOpen(fileNumber, FileName, OpenMode.Append)
+            fileOpened = True
+            PrintLine(fileNumber, Data)
         Catch ex As Exception
             MsgBox(FileName + "が正常生成されませんでした" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
-            If flagTmp = True Then FileClose(rfn)
+            If fileOpened = True Then FileClose(fileNumber)
         End Try
     End Sub
 
