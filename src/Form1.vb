@@ -777,11 +777,9 @@ Public Class Form1
     Private Sub Output()
 
         Dim FileName As String = Me.TBox_OutputName.Text.Trim
-        ' This local shadows the array field of the same name; the field is reached through
-        ' Me.CharCodeNo below.
-        Dim CharCodeNo As Integer
+        Dim CodePage As Integer
         Dim dr As DialogResult
-        Dim SelectStyle As Integer
+        Dim ProgressCount As Integer
         Dim i As Integer
         Dim LastIndex As Integer            '最終行番号
         Dim OutputFullPath As String
@@ -809,7 +807,7 @@ Public Class Form1
         ' keep in step with OutputFolderPath.
         OutputFullPath = System.IO.Path.Combine(Me.Label_OutputFolderPath.Text, FileName)
 
-        SelectStyle = 0
+        ProgressCount = 0
 
         Me.PBar_Output.Minimum = 0
         Me.PBar_Output.Maximum = Me.LView_ReplayFiles.Items.Count
@@ -837,17 +835,17 @@ Public Class Form1
         Try
 
             '文字コード設定
-            Select Case Me.CBox_CharCode.SelectedIndex - 1
-                Case 0
-                    CharCodeNo = Me.CharCodeNo(1)
+            Select Case Me.CBox_CharCode.SelectedIndex
                 Case 1
-                    CharCodeNo = Me.CharCodeNo(2)
+                    CodePage = Me.CharCodeNo(1)
                 Case 2
-                    CharCodeNo = Me.CharCodeNo(3)
+                    CodePage = Me.CharCodeNo(2)
                 Case 3
-                    CharCodeNo = Me.CharCodeNo(4)
+                    CodePage = Me.CharCodeNo(3)
+                Case 4
+                    CodePage = Me.CharCodeNo(4)
                 Case Else
-                    CharCodeNo = Me.CharCodeNo(0)
+                    CodePage = Me.CharCodeNo(0)
             End Select
 
             '=====[ 先頭行書き込み ]=====
@@ -855,7 +853,7 @@ Public Class Form1
                 ' Every part expands \s_today and \s_time. Rows also expand \lcnt, \now and \time,
                 ' and the footer \today, \now and \time.
                 obj.FileWrite(OutputFullPath, _
-                      Me.TBox_HeadCode.Text.Replace("\s_today", Today).Replace("\s_time", TimeOfDay), False, CharCodeNo)
+                      Me.TBox_HeadCode.Text.Replace("\s_today", Today).Replace("\s_time", TimeOfDay), False, CodePage)
             End If
 
             ' With an empty list, LastIndex is -1, the row loop does not run, and only the header
@@ -870,13 +868,13 @@ Public Class Form1
                     ' Keeps the progress label and bar repainting on each row; the disabled
                     ' controls block other actions.
                     Application.DoEvents()
-                    ' SelectStyle counts every row, including those the mode filter skips, so the
+                    ' ProgressCount counts every row, including those the mode filter skips, so the
                     ' bar reaches Maximum (the row count) exactly on the last row.
-                    SelectStyle = SelectStyle + 1
+                    ProgressCount = ProgressCount + 1
 
-                    Me.Label_Information.Text = "出力中です　 全体( " & SelectStyle & " / " & (LastIndex + 1) & " )" & Me.LView_ReplayFiles.Items(i).SubItems(1).Text
+                    Me.Label_Information.Text = "出力中です　 全体( " & ProgressCount & " / " & (LastIndex + 1) & " )" & Me.LView_ReplayFiles.Items(i).SubItems(1).Text
 
-                    Me.PBar_Output.Value = SelectStyle
+                    Me.PBar_Output.Value = ProgressCount
 
 
                     '=====[ モードの分解 ]=====
@@ -926,7 +924,7 @@ Public Class Form1
 
                     '=====[ 書き込み ]=====
                     obj.FileWrite(OutputFullPath, _
-                          Me.TBox_MidCode.Text.Replace("\s_today", Today).Replace("\s_time", TimeOfDay).Replace("\lcnt", i + 1).Replace("\now", Now).Replace("\time", TimeOfDay).Replace(Item0_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(0).Text).Replace(Item1_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(1).Text).Replace(Item2_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(2).Text).Replace(Item3_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(3).Text).Replace(Item4_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(4).Text).Replace(Item5_OutputKeyWord_1, ModeName).Replace(Item5_OutputKeyWord_2, BattleMode).Replace(Item5_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(5).Text).Replace(Item6_OutputKeyWord_1, UseChar1P).Replace(Item6_OutputKeyWord_2, UseChar2P).Replace(Item6_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(6).Text).Replace(Item7_OutputKeyWord_1, Power1P).Replace(Item7_OutputKeyWord_2, Power2P).Replace(Item7_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(7).Text).Replace(Item8_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(8).Text), True, CharCodeNo)
+                          Me.TBox_MidCode.Text.Replace("\s_today", Today).Replace("\s_time", TimeOfDay).Replace("\lcnt", i + 1).Replace("\now", Now).Replace("\time", TimeOfDay).Replace(Item0_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(0).Text).Replace(Item1_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(1).Text).Replace(Item2_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(2).Text).Replace(Item3_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(3).Text).Replace(Item4_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(4).Text).Replace(Item5_OutputKeyWord_1, ModeName).Replace(Item5_OutputKeyWord_2, BattleMode).Replace(Item5_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(5).Text).Replace(Item6_OutputKeyWord_1, UseChar1P).Replace(Item6_OutputKeyWord_2, UseChar2P).Replace(Item6_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(6).Text).Replace(Item7_OutputKeyWord_1, Power1P).Replace(Item7_OutputKeyWord_2, Power2P).Replace(Item7_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(7).Text).Replace(Item8_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(8).Text), True, CodePage)
 Output_EndScript:
                 Next
             End If
@@ -935,7 +933,7 @@ Output_EndScript:
             '=====[ フッタ部書き込み ]=====
             If Me.CBox_FootCode.Checked = True Then
                 obj.FileWrite(OutputFullPath, _
-                      Me.TBox_FootCode.Text.Replace("\s_today", Today).Replace("\s_time", TimeOfDay).Replace("\today", Today).Replace("\now", Now).Replace("\time", TimeOfDay), True, CharCodeNo)
+                      Me.TBox_FootCode.Text.Replace("\s_today", Today).Replace("\s_time", TimeOfDay).Replace("\today", Today).Replace("\now", Now).Replace("\time", TimeOfDay), True, CodePage)
             End If
 
             Me.PBar_Output.Value = 0
