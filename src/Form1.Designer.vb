@@ -22,7 +22,7 @@
         Me.TControl_Replaydata = New System.Windows.Forms.TabControl
         Me.TabPage1 = New System.Windows.Forms.TabPage
         Me.LView_ReplayFiles = New System.Windows.Forms.ListView
-        Me.ContextMenuStrip = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.CMStrip_ReplayFiles = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.TSMItem_GetList = New System.Windows.Forms.ToolStripMenuItem
         Me.TSMItem_ClearList = New System.Windows.Forms.ToolStripMenuItem
         Me.TSMItem_ItemRemove = New System.Windows.Forms.ToolStripMenuItem
@@ -120,11 +120,11 @@
         Me.Label_ReplayFolderPath = New System.Windows.Forms.Label
         Me.Label_OutputFolderPath = New System.Windows.Forms.Label
         Me.Label_Information = New System.Windows.Forms.Label
-        Me.FBDialog = New System.Windows.Forms.FolderBrowserDialog
-        Me.FolderBrowserDialog = New System.Windows.Forms.FolderBrowserDialog
+        Me.FBDialog_ReplayFolder = New System.Windows.Forms.FolderBrowserDialog
+        Me.FBDialog_OutputFolder = New System.Windows.Forms.FolderBrowserDialog
         Me.TControl_Replaydata.SuspendLayout()
         Me.TabPage1.SuspendLayout()
-        Me.ContextMenuStrip.SuspendLayout()
+        Me.CMStrip_ReplayFiles.SuspendLayout()
         Me.Replaydata_GBox.SuspendLayout()
         Me.TabPage2.SuspendLayout()
         Me.TabPage5.SuspendLayout()
@@ -171,7 +171,7 @@
         Me.LView_ReplayFiles.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.LView_ReplayFiles.ContextMenuStrip = Me.ContextMenuStrip
+        Me.LView_ReplayFiles.ContextMenuStrip = Me.CMStrip_ReplayFiles
         Me.LView_ReplayFiles.FullRowSelect = True
         Me.LView_ReplayFiles.GridLines = True
         Me.LView_ReplayFiles.Location = New System.Drawing.Point(3, 119)
@@ -181,11 +181,11 @@
         Me.LView_ReplayFiles.UseCompatibleStateImageBehavior = False
         Me.LView_ReplayFiles.View = System.Windows.Forms.View.Details
         '
-        'ContextMenuStrip
+        'CMStrip_ReplayFiles
         '
-        Me.ContextMenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSMItem_GetList, Me.TSMItem_ClearList, Me.TSMItem_ItemRemove, Me.TSMItem_FileRemove, Me.ToolStripSeparator1, Me.TSMItem_SelectRpyFolder, Me.TSMItem_SelectOutFolder})
-        Me.ContextMenuStrip.Name = "ContextMenuStrip"
-        Me.ContextMenuStrip.Size = New System.Drawing.Size(213, 142)
+        Me.CMStrip_ReplayFiles.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSMItem_GetList, Me.TSMItem_ClearList, Me.TSMItem_ItemRemove, Me.TSMItem_FileRemove, Me.ToolStripSeparator1, Me.TSMItem_SelectRpyFolder, Me.TSMItem_SelectOutFolder})
+        Me.CMStrip_ReplayFiles.Name = "CMStrip_ReplayFiles"
+        Me.CMStrip_ReplayFiles.Size = New System.Drawing.Size(213, 142)
         '
         'TSMItem_GetList
         '
@@ -1208,7 +1208,7 @@
         Me.Text = "Form1"
         Me.TControl_Replaydata.ResumeLayout(False)
         Me.TabPage1.ResumeLayout(False)
-        Me.ContextMenuStrip.ResumeLayout(False)
+        Me.CMStrip_ReplayFiles.ResumeLayout(False)
         Me.Replaydata_GBox.ResumeLayout(False)
         Me.Replaydata_GBox.PerformLayout()
         Me.TabPage2.ResumeLayout(False)
@@ -1276,7 +1276,7 @@
     Friend WithEvents Label_SubItem6 As System.Windows.Forms.Label
     Friend WithEvents Label_SubItem5 As System.Windows.Forms.Label
     Friend WithEvents Label_SubItem4 As System.Windows.Forms.Label
-    Friend WithEvents FBDialog As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents FBDialog_ReplayFolder As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents RButton_AutoExtension_Off As System.Windows.Forms.RadioButton
     Friend WithEvents RButton_AutoExtension_On As System.Windows.Forms.RadioButton
     Friend WithEvents RButton_OutputMode3 As System.Windows.Forms.RadioButton
@@ -1327,8 +1327,8 @@
     Friend WithEvents TBox_MidCode As System.Windows.Forms.TextBox
     Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
     Friend WithEvents TBox_FootCode As System.Windows.Forms.TextBox
-    Friend WithEvents FolderBrowserDialog As System.Windows.Forms.FolderBrowserDialog
-    Friend WithEvents ContextMenuStrip As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents FBDialog_OutputFolder As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents CMStrip_ReplayFiles As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents TSMItem_GetList As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TSMItem_ClearList As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TSMItem_ItemRemove As System.Windows.Forms.ToolStripMenuItem

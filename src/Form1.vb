@@ -593,10 +593,10 @@ Public Class Form1
     Private Function RepFolderSelect() As Boolean
         ' The replay and output folders use separate dialogs, so each keeps its own last-selected
         ' path.
-        Dim dr As DialogResult = FBDialog.ShowDialog()
+        Dim dr As DialogResult = FBDialog_ReplayFolder.ShowDialog()
         RepFolderSelect = False
         If dr = DialogResult.OK Then
-            ReplayFolderPath = FBDialog.SelectedPath
+            ReplayFolderPath = FBDialog_ReplayFolder.SelectedPath
             Me.Label_ReplayFolderPath.Text = ReplayFolderPath
 
             GetAllFiles(ReplayFolderPath, "th9_*.rpy")
@@ -609,10 +609,10 @@ Public Class Form1
     End Function
 
     Private Function OutFolderSelect() As Boolean
-        Dim dr As DialogResult = FolderBrowserDialog.ShowDialog()
+        Dim dr As DialogResult = FBDialog_OutputFolder.ShowDialog()
         OutFolderSelect = False
         If dr = DialogResult.OK Then
-            OutputFolderPath = FolderBrowserDialog.SelectedPath
+            OutputFolderPath = FBDialog_OutputFolder.SelectedPath
             Me.Label_OutputFolderPath.Text = OutputFolderPath
 
             OutFolderSelect = True

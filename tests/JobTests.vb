@@ -179,20 +179,20 @@ Public Class JobTests
             File.WriteAllText(Path.Combine(other, "th9_09.rpy"), "プレイヤー名" & vbTab & "Eve", Workplace.ShiftJis)
             Dim f = w.Start()
 
-            f.FBDialog.SelectedPath = other
+            f.FBDialog_ReplayFolder.SelectedPath = other
             Using New Dialogs("OK")
                 f.Button_ReplayFolderPath.PerformClick()
             End Using
             Assert.Equal(other, f.Label_ReplayFolderPath.Text)
             Assert.Equal({"th9_09.rpy"}, Names(f))
 
-            f.FBDialog.SelectedPath = w.Replays
+            f.FBDialog_ReplayFolder.SelectedPath = w.Replays
             Using New Dialogs("OK")
                 f.TSMItem_SelectRpyFolder.PerformClick()
             End Using
             Assert.Equal({"th9_01.rpy"}, Names(f))
 
-            f.FBDialog.SelectedPath = other
+            f.FBDialog_ReplayFolder.SelectedPath = other
             Using d As New Dialogs("Cancel", "OK")
                 f.Button_ReplayFolderPath.PerformClick()
                 Assert.Equal("キャンセルしました", d.Messages.Last())
@@ -209,13 +209,13 @@ Public Class JobTests
             Directory.CreateDirectory(other)
             Dim f = w.Start()
 
-            f.FolderBrowserDialog.SelectedPath = w.Root
+            f.FBDialog_OutputFolder.SelectedPath = w.Root
             Using New Dialogs("OK")
                 f.TSMItem_SelectOutFolder.PerformClick()
             End Using
             Assert.Equal(w.Root, f.Label_OutputFolderPath.Text)
 
-            f.FolderBrowserDialog.SelectedPath = other
+            f.FBDialog_OutputFolder.SelectedPath = other
             Using New Dialogs("OK")
                 f.Button_OutputFolderPath.PerformClick()
             End Using
