@@ -6,7 +6,7 @@
 Public Class Form1
     '=====[ 変数定義 ]=====
 
-    Private obj As New FileWriter     '外部クラスのインスタンス
+    Private fileWriter As New FileWriter     '外部クラスのインスタンス
     Private listViewItemSorter As ListViewItemComparer     'リストビューソート用変数
     Private FormCloseEnabled As Boolean = True             '閉じることができるかどうかを格納
 
@@ -189,7 +189,7 @@ Public Class Form1
             Item5 = "[OutCode_Mid_YN ]`" & Me.CBox_FootCode.Checked & vbCrLf
             Item6 = "[OutRepMode     ]`" & RepMode & vbCrLf
             Item7 = "[AutoExtension  ]`" & Item7
-            obj.Ini_Writer(Item0 & Item1 & Item2 & Item3 & Item4 & Item5 & Item6 & Item7, "config.ini")
+            fileWriter.Ini_Writer(Item0 & Item1 & Item2 & Item3 & Item4 & Item5 & Item6 & Item7, "config.ini")
         Else
             MsgBox("config.iniは読み取り専用属性に設定されています", MsgBoxStyle.Critical)
             ' Answering No cancels the close and keeps the form open.
@@ -852,7 +852,7 @@ Public Class Form1
             If Me.CBox_HeadCode.Checked = True Then
                 ' Every part expands \s_today and \s_time. Rows also expand \lcnt, \now and \time,
                 ' and the footer \today, \now and \time.
-                obj.FileWrite(OutputFullPath, _
+                fileWriter.FileWrite(OutputFullPath, _
                       Me.TBox_HeadCode.Text.Replace("\s_today", Today).Replace("\s_time", TimeOfDay), False, CodePage)
             End If
 
@@ -923,7 +923,7 @@ Public Class Form1
                     If Power.Length > 2 Then Power2P = Power(2)
 
                     '=====[ 書き込み ]=====
-                    obj.FileWrite(OutputFullPath, _
+                    fileWriter.FileWrite(OutputFullPath, _
                           Me.TBox_MidCode.Text.Replace("\s_today", Today).Replace("\s_time", TimeOfDay).Replace("\lcnt", i + 1).Replace("\now", Now).Replace("\time", TimeOfDay).Replace(Item0_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(0).Text).Replace(Item1_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(1).Text).Replace(Item2_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(2).Text).Replace(Item3_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(3).Text).Replace(Item4_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(4).Text).Replace(Item5_OutputKeyWord_1, ModeName).Replace(Item5_OutputKeyWord_2, BattleMode).Replace(Item5_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(5).Text).Replace(Item6_OutputKeyWord_1, UseChar1P).Replace(Item6_OutputKeyWord_2, UseChar2P).Replace(Item6_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(6).Text).Replace(Item7_OutputKeyWord_1, Power1P).Replace(Item7_OutputKeyWord_2, Power2P).Replace(Item7_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(7).Text).Replace(Item8_OutputKeyWord, Me.LView_ReplayFiles.Items(i).SubItems(8).Text), True, CodePage)
 Output_EndScript:
                 Next
@@ -932,7 +932,7 @@ Output_EndScript:
 
             '=====[ フッタ部書き込み ]=====
             If Me.CBox_FootCode.Checked = True Then
-                obj.FileWrite(OutputFullPath, _
+                fileWriter.FileWrite(OutputFullPath, _
                       Me.TBox_FootCode.Text.Replace("\s_today", Today).Replace("\s_time", TimeOfDay).Replace("\today", Today).Replace("\now", Now).Replace("\time", TimeOfDay), True, CodePage)
             End If
 
@@ -1158,7 +1158,7 @@ Output_EndScript:
                     Items = Items & Style_SaveItem2 & "`" & Me.TBox_FootCode.Lines(CountInt).TrimEnd & vbCrLf
                 Next
 
-                obj.Ini_Writer(Items, System.IO.Path.Combine("style", "mystyle.rts"))
+                fileWriter.Ini_Writer(Items, System.IO.Path.Combine("style", "mystyle.rts"))
                 Me.Label_Information.Text = "設定の保存が完了しました"
             Else
                 MsgBox("mystyle.rtsは読み取り専用属性に設定されています", MsgBoxStyle.Critical)
