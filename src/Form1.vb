@@ -223,7 +223,7 @@ Public Class Form1
         End Try
     End Sub
 
-    Private Sub FileList_LView_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub LView_ReplayFiles_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
         ' クリックされた列番号を渡す
         Me.listViewItemSorter.Column = e.Column
 
@@ -331,16 +331,16 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Wires the column-click handler with AddHandler, because FileList_LView_ColumnClick has no
-    ''' Handles clause. Sort modes follow subitem order; only the play-time column is compared as
-    ''' DateTime.
+    ''' Wires the column-click handler with AddHandler, because LView_ReplayFiles_ColumnClick has
+    ''' no Handles clause. Sort modes follow subitem order; only the play-time column is compared
+    ''' as DateTime.
     ''' </summary>
     Private Function SortInitialize() As Boolean
         SortInitialize = False
 
         Try
             ' Listビューのｲﾍﾞﾝﾄ
-            AddHandler Me.LView_ReplayFiles.ColumnClick, AddressOf Me.FileList_LView_ColumnClick
+            AddHandler Me.LView_ReplayFiles.ColumnClick, AddressOf Me.LView_ReplayFiles_ColumnClick
 
             ' Listビューのｵｰﾀﾞｰｸﾗｽのｲﾝｽﾀﾝｽを作る
             Me.listViewItemSorter = New ListViewItemComparer
