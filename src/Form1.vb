@@ -900,17 +900,14 @@ Public Class Form1
                         If Mode <> "Match" Then
                             GoTo Output_EndScript
                         End If
+                    End If
+
+                    ' In the all-replays and Match-only modes alike, a Match row needs at least
+                    ' four mode words and three character words. A row with fewer throws, and the
+                    ' Catch below ends the whole output.
+                    If Mode = "Match" Then
                         BattleMode = ModeNode(1) & " vs " & ModeNode(3)
                         UseChar2P = UseChar(2)
-                    Else
-                        '通常モード
-                        If Mode = "Match" Then
-                            ' In this and the Match-only branch, a Match row needs at least four
-                            ' mode words and three character words. A row with fewer throws, and
-                            ' the Catch below ends the whole output.
-                            BattleMode = ModeNode(1) & " vs " & ModeNode(3)
-                            UseChar2P = UseChar(2)
-                        End If
                     End If
 
 
